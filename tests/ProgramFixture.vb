@@ -38,17 +38,19 @@ Public Class ProgramFixture
 
     ''' <summary>Holds the keys down on the X display for one tick of Timer1.</summary>
     Public Sub Press(ByVal ParamArray keys() As String)
-        Xdotool("keydown " & String.Join(" ", keys))
+        Dim keyNames As String = String.Join(" ", keys)
+        Output("xdotool", "keydown " & keyNames)
         Thread.Sleep(50)
         Run(Sub() GetType(Windows.Forms.Timer).GetMethod("OnTick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Form.Timer1, New Object() {EventArgs.Empty}))
-        Xdotool("keyup " & String.Join(" ", keys))
+        Output("xdotool", "keyup " & keyNames)
     End Sub
 
-    Public Shared Function Xdotool(ByVal arguments As String) As String
-        Dim p As Process = Process.Start(New ProcessStartInfo("xdotool", arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Dim output As String = p.StandardOutput.ReadToEnd()
+    ''' <summary>Runs a tool of the X display (xdotool, xclip) and returns what it printed.</summary>
+    Public Shared Function Output(ByVal command As String, ByVal arguments As String) As String
+        Dim p As Process = Process.Start(New ProcessStartInfo(command, arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim printed As String = p.StandardOutput.ReadToEnd()
         p.WaitForExit()
-        Return output
+        Return printed
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
