@@ -1,17 +1,30 @@
 Public Class Form1
     Dim CurrentCords, cords1, cords2, cords3, cords4 As String
+    Dim keysDown, keysDownBefore As New List(Of Keys)
+
+    ''' <summary>
+    ''' True only on the first tick that the key is down, so a press held over several ticks acts
+    ''' once. Every call in one tick gives the same answer.
+    ''' </summary>
+    Private Function KeyPressed(ByVal key As Keys) As Boolean
+        If GetAsyncKeyState(key) = 0 Then Return False
+        If Not keysDown.Contains(key) Then keysDown.Add(key)
+        Return Not keysDownBefore.Contains(key)
+    End Function
 
     ''' <summary>
     ''' Timer1 is enabled in the designer with no Interval set, so this polls at the 100 ms default.
     ''' </summary>
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+        keysDownBefore = keysDown
+        keysDown = New List(Of Keys)
         ' Reads three 4-byte floats at 52, 56 and 60 bytes past the pointer at &H7E49C0, and
         ' scales each by 16 for the path data. Str always writes a period, plus a leading space
         ' for non-negative values, which Trim drops. 12.5 becomes "200".
         CurrentCords = Trim(Str(ReadFloat("gta-vc", (ReadInteger("gta-vc", &H7E49C0, 4) + 52), 4) * 16)) & ", " & Trim(Str(ReadFloat("gta-vc", (ReadInteger("gta-vc", &H7E49C0, 4) + 56), 4) * 16)) & ", " & Trim(Str(ReadFloat("gta-vc", (ReadInteger("gta-vc", &H7E49C0, 4) + 60), 4) * 16))
         TxtMA.Text = CurrentCords
       
-        If GetAsyncKeyState(Keys.F12) Then
+        If KeyPressed(Keys.F12) Then
             ' Any state other than Line alone switches to Line.
             If RadioStraightLine.Checked = True And RadioJunction.Checked = False Then
                 RadioJunction.Checked = True
@@ -35,21 +48,21 @@ Public Class Form1
             End If
         End If
 
-        If GetAsyncKeyState(Keys.F2) Then
+        If KeyPressed(Keys.F2) Then
             NodeOpen()
         End If
 
-        If GetAsyncKeyState(Keys.F4) Then
+        If KeyPressed(Keys.F4) Then
             Capturedat(preNodeCords)
         End If
 
-        If GetAsyncKeyState(Keys.F5) Then
+        If KeyPressed(Keys.F5) Then
             Capturedat(CurrentCords)
         End If
 
 
         ' Runs after CurrentCords is refreshed above, so the slot gets this tick's position.
-        If My.Computer.Keyboard.AltKeyDown = True And GetAsyncKeyState(Keys.D1) Then
+        If My.Computer.Keyboard.AltKeyDown = True And KeyPressed(Keys.D1) Then
             intSound = intSound + 1
             With (snd)
                 .Name = "SOUND" & intSound
@@ -59,7 +72,7 @@ Public Class Form1
             cords1 = CurrentCords
         End If
 
-        If My.Computer.Keyboard.AltKeyDown = True And GetAsyncKeyState(Keys.D2) Then
+        If My.Computer.Keyboard.AltKeyDown = True And KeyPressed(Keys.D2) Then
             intSound = intSound + 1
             With (snd)
                 .Name = "SOUND" & intSound
@@ -68,7 +81,7 @@ Public Class Form1
             cords2 = CurrentCords
         End If
 
-        If My.Computer.Keyboard.AltKeyDown = True And GetAsyncKeyState(Keys.D3) Then
+        If My.Computer.Keyboard.AltKeyDown = True And KeyPressed(Keys.D3) Then
             intSound = intSound + 1
             With (snd)
                 .Name = "SOUND" & intSound
@@ -77,7 +90,7 @@ Public Class Form1
             cords3 = CurrentCords
         End If
 
-        If My.Computer.Keyboard.AltKeyDown = True And GetAsyncKeyState(Keys.D4) Then
+        If My.Computer.Keyboard.AltKeyDown = True And KeyPressed(Keys.D4) Then
             intSound = intSound + 1
             With (snd)
                 .Name = "SOUND" & intSound
@@ -88,7 +101,7 @@ Public Class Form1
 
 
         ' Only the left Ctrl key recalls a slot, while storing accepts either Alt key.
-        If (GetAsyncKeyState(Keys.LControlKey) <> 0) And (GetAsyncKeyState(Keys.D1) <> 0) Then
+        If (GetAsyncKeyState(Keys.LControlKey) <> 0) And KeyPressed(Keys.D1) Then
             ' A slot never stored is Nothing, so Len gives 0 and the error sound plays. Any stored
             ' position is at least "0, 0, 0", which is seven characters.
             If Len(cords1) >= 5 Then
@@ -102,7 +115,7 @@ Public Class Form1
             End If
         End If
 
-        If (GetAsyncKeyState(Keys.LControlKey) <> 0) And (GetAsyncKeyState(Keys.D2) <> 0) Then
+        If (GetAsyncKeyState(Keys.LControlKey) <> 0) And KeyPressed(Keys.D2) Then
             If Len(cords2) >= 5 Then
                 Capturedat(cords2)
             Else
@@ -114,7 +127,7 @@ Public Class Form1
             End If
         End If
 
-        If (GetAsyncKeyState(Keys.LControlKey) <> 0) And (GetAsyncKeyState(Keys.D3) <> 0) Then
+        If (GetAsyncKeyState(Keys.LControlKey) <> 0) And KeyPressed(Keys.D3) Then
             If Len(cords3) >= 5 Then
                 Capturedat(cords3)
             Else
@@ -126,7 +139,7 @@ Public Class Form1
             End If
         End If
 
-        If (GetAsyncKeyState(Keys.LControlKey) <> 0) And (GetAsyncKeyState(Keys.D4) <> 0) Then
+        If (GetAsyncKeyState(Keys.LControlKey) <> 0) And KeyPressed(Keys.D4) Then
             If Len(cords4) >= 5 Then
                 Capturedat(cords4)
             Else
@@ -138,7 +151,7 @@ Public Class Form1
             End If
         End If
 
-        If GetAsyncKeyState(Keys.F10) Then
+        If KeyPressed(Keys.F10) Then
             NodeClose()
         End If
     End Sub

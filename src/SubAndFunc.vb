@@ -208,6 +208,7 @@ Module SubAndFunc
                 .Name = "SOUND" & intSound
                 .play(17, False, 1000)
             End With
+            Exit Sub
         Else
 
             ' Junction points keep their marked order and only slot 1 gets the -1 link.

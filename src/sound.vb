@@ -16,6 +16,11 @@ Public Class sound
 
     Public Sub play(ByVal id As Integer, ByVal repeat As Boolean, Optional ByVal vol As Integer = 1000)
         Dim cmd, ret As String
+        ' A Name played before still holds its device, which is closed so that Open can reuse
+        ' the alias.
+        cmd = "close " & oName
+        ret = 0
+        mciSendString(cmd, ret, 0, 0)
         If repeat Then
             ' The alias is the current Name, and later commands in this method refer to the file
             ' by it, so Name must be set before play and contain no spaces.

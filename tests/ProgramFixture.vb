@@ -38,11 +38,24 @@ Public Class ProgramFixture
 
     ''' <summary>Holds the keys down on the X display for one tick of Timer1.</summary>
     Public Sub Press(ByVal ParamArray keys() As String)
+        Hold(1, keys)
+    End Sub
+
+    ''' <summary>Holds the keys down for the given ticks of Timer1, then lets one tick pass with them up.</summary>
+    Public Sub Hold(ByVal ticks As Integer, ByVal ParamArray keys() As String)
         Dim keyNames As String = String.Join(" ", keys)
         Output("xdotool", "keydown " & keyNames)
         Thread.Sleep(50)
-        Run(Sub() GetType(Windows.Forms.Timer).GetMethod("OnTick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Form.Timer1, New Object() {EventArgs.Empty}))
+        For tick As Integer = 1 To ticks
+            Run(AddressOf TickTimer)
+        Next
         Output("xdotool", "keyup " & keyNames)
+        Thread.Sleep(50)
+        Run(AddressOf TickTimer)
+    End Sub
+
+    Private Sub TickTimer()
+        GetType(Windows.Forms.Timer).GetMethod("OnTick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Form.Timer1, New Object() {EventArgs.Empty})
     End Sub
 
     ''' <summary>Runs a tool of the X display (xdotool, xclip) and returns what it printed.</summary>
