@@ -73,7 +73,7 @@ Module SubAndFunc
         Dim Tempoint As String
         Dim j, k As Integer
         Dim i As Integer
-        Dim tempCoDinates As String
+        Dim attributes As String
         'if only one point  is marked
         If captureCnt = 1 Or captureCnt = 0 Then
             intSound = intSound + 1
@@ -174,14 +174,14 @@ Module SubAndFunc
                 ' The slot itself is overwritten, so an empty slot is written as three zero
                 ' coordinates and six zero attributes.
                 cappos(i) = "0" + ", " + "0" + ", " + "0"
-                tempCoDinates = "," + "0" + "," + "0" + "," + "0" + "," + "0" + "," + "0" + "," + "0"
+                attributes = "," + "0" + "," + "0" + "," + "0" + "," + "0" + "," + "0" + "," + "0"
 
             Else
-                tempCoDinates = ", " + Trim(Form1.TextBoxmedian.Text) + ", " + Trim(Form1.TextBoxleft.Text) + ", " + Trim(Form1.TextBoxright.Text) + ", " + Trim(Form1.ComboBoxfg1.Text) + ", " + Trim(Form1.ComboBoxfg2.Text) + ", " + Trim(Form1.ComboBoxfg3.Text)
+                attributes = ", " + Trim(Form1.TextBoxmedian.Text) + ", " + Trim(Form1.TextBoxleft.Text) + ", " + Trim(Form1.TextBoxright.Text) + ", " + Trim(Form1.ComboBoxfg1.Text) + ", " + Trim(Form1.ComboBoxfg2.Text) + ", " + Trim(Form1.ComboBoxfg3.Text)
             End If
 
             ' Str puts a leading space before a non-negative number, hence the Trim.
-            Form1.TextBox1.Text = Form1.TextBox1.Text + " " + Trim(Str(Nodetype)) + ", " + Trim(Str(nodeNext(i))) + ", " + "0, " + cappos(i) + tempCoDinates + vbCrLf
+            Form1.TextBox1.Text = Form1.TextBox1.Text + " " + Trim(Str(Nodetype)) + ", " + Trim(Str(nodeNext(i))) + ", " + "0, " + cappos(i) + attributes + vbCrLf
         Next
         intSound = intSound + 1
         With snd
@@ -191,7 +191,7 @@ Module SubAndFunc
     End Sub
     Private Sub junctioncapture()
         Dim i, j As Integer
-        Dim tempCoDinates As String
+        Dim attributes As String
         'if only one point  is marked
         If captureCnt = 1 Or captureCnt = 0 Then
             intSound = intSound + 1
@@ -241,13 +241,13 @@ Module SubAndFunc
 
             If cappos(i) = "Null" Then
                 cappos(i) = "0" + ", " + "0" + ", " + "0"
-                tempCoDinates = "," + "0" + "," + "0" + "," + "0" + "," + "0" + "," + "0" + "," + "0"
+                attributes = "," + "0" + "," + "0" + "," + "0" + "," + "0" + "," + "0" + "," + "0"
             Else
-                tempCoDinates = ", " + Trim(Form1.TextBoxmedian.Text) + ", " + Trim(Form1.TextBoxleft.Text) + ", " + Trim(Form1.TextBoxright.Text) + ", " + Trim(Form1.ComboBoxfg1.Text) + ", " + Trim(Form1.ComboBoxfg2.Text) + ", " + Trim(Form1.ComboBoxfg3.Text)
+                attributes = ", " + Trim(Form1.TextBoxmedian.Text) + ", " + Trim(Form1.TextBoxleft.Text) + ", " + Trim(Form1.TextBoxright.Text) + ", " + Trim(Form1.ComboBoxfg1.Text) + ", " + Trim(Form1.ComboBoxfg2.Text) + ", " + Trim(Form1.ComboBoxfg3.Text)
             End If
 
             '10th feb 2015'
-            Form1.TextBox1.Text = Form1.TextBox1.Text + " " + Trim(Str(Nodetype)) + ", " + Trim(Str(nodeNext(i))) + ", " + "0, " + cappos(i) + tempCoDinates + vbCrLf
+            Form1.TextBox1.Text = Form1.TextBox1.Text + " " + Trim(Str(Nodetype)) + ", " + Trim(Str(nodeNext(i))) + ", " + "0, " + cappos(i) + attributes + vbCrLf
 
         Next
 
